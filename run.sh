@@ -1,15 +1,25 @@
 #!/usr/bin/env bash
-# bash run.sh test : installs what this machine lacks, builds, starts the geocoding-server stand-in
-# and runs the tests under Xvfb; the server stops when they end.
+# Installs what this machine lacks, builds, and starts the geocoding-server stand-in; then
+#   bash run.sh test               runs the tests under Xvfb
+#   bash run.sh example [ADDRESS]  runs the example host program, on $DISPLAY or else under Xvfb
+# The server stops when they end.
 set -e
 cd "$(dirname "$0")"
 command -v mono >/dev/null && command -v xvfb-run >/dev/null && command -v xauth >/dev/null ||
     { apt-get update && apt-get install -y mono-complete xvfb xauth; }
-export GMAPSX_GEOCODER=${GMAPSX_GEOCODER:-127.0.0.1:8765}
+export GMAPSX_GEOCODER=${GMAPSX_GEOCODER:-127.0.0.1:8765} MONO_BROWSER_ENGINE=webkit
 dotnet build stubs/GeoServer -v q -nologo
 mono stubs/GeoServer/bin/Debug/net48/GeoServer.exe &
 trap 'kill $!' EXIT
 case "$1" in
-    test) xvfb-run -a dotnet test tests ;;
-    *) echo "usage: bash run.sh test" >&2; exit 2 ;;
+    test)
+        dotnet build tests -v q -nologo
+        xvfb-run -a mono tests/bin/Debug/net48/xunit.console.exe tests/bin/Debug/net48/GMapsX.Tests.dll -parallel none ;;
+    example)
+        dotnet build example -v q -nologo
+        shift
+        cd example/bin/Debug/net48
+        if [ -n "$DISPLAY" ]; then mono GMapsXExample.exe "$@"
+        else xvfb-run -a -s "-screen 0 1400x800x24" mono GMapsXExample.exe "$@"; fi ;;
+    *) echo "usage: bash run.sh test | bash run.sh example [ADDRESS ...]" >&2; exit 2 ;;
 esac

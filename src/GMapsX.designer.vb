@@ -853,6 +853,7 @@ Partial Class GMapsX
         Me.Controls.Add(Me.pGM)
         Me.Controls.Add(Me.pRT)
         Me.Controls.Add(Me.bListP)
+        Me.Controls.Add(Me.pSV)
         Me.Controls.Add(Me.WBrowser)
         Me.Controls.Add(Me.BxX2My)
         Me.Controls.Add(Me.BxMy2X)
@@ -861,7 +862,6 @@ Partial Class GMapsX
         Me.Controls.Add(Me.BxStView)
         Me.Controls.Add(Me.WRoute)
         Me.Controls.Add(Me.BxGMaps)
-        Me.Controls.Add(Me.pSV)
         Me.Name = "GMapsVB"
         Me.Size = New System.Drawing.Size(1360, 600)
         Me.pRT.ResumeLayout(False)

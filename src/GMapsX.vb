@@ -1,5 +1,6 @@
 Imports System.Windows.Forms, System.ComponentModel, Microsoft.Win32
 
+<System.Runtime.InteropServices.ComVisible(True)>
 Public Class GMapsX
     ''' <summary>
     ''' Row 0 holds MyPlace and row 1 Place2. Columns are name, latitude, longitude (culture
@@ -543,7 +544,8 @@ Public Class GMapsX
         Return RetArr
     End Function
 
-    Private Sub GMaps_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub GMaps_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        WBrowser.ObjectForScripting = Me
         Visible = False
         Loading = False
     End Sub

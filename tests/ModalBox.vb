@@ -27,6 +27,11 @@ Public Class ModalBox
         TextOf = ""
         For Each child As Control In c.Controls
             TextOf &= child.Text & vbLf & TextOf(child)
+            If TypeOf child Is ListView Then
+                For Each Row As ListViewItem In CType(child, ListView).Items
+                    TextOf &= String.Join("|", Row.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(S) S.Text)) & vbLf
+                Next
+            End If
         Next
     End Function
 
