@@ -18,7 +18,7 @@ Public Class GMapsX
     Private WP_FromParent As Byte = 0
     ''' <summary>
     ''' Stays 1 while only the host has called LoadPlace. The first Define button click sets it to 0
-    ''' for good.
+    ''' until Clear.
     ''' </summary>
     Private ParentFlag As Byte = 1
     Private VisiblePanel As Byte = 1 ' 1=DetailPanel / 2=RoutePanel / 3-SVPanel
@@ -94,7 +94,7 @@ Public Class GMapsX
     Public Event GeoResults(ByVal Adjusted As Boolean, ByVal Type As Byte, ByVal IndexWP As Integer, ByVal Address As String, ByVal Latitude As String, ByVal Longitude As String, ByVal Accuracy As String)
 
     Public Sub Clear()
-        DefPlaces = 0
+        DefPlaces = 0 : PlacesFromParent = 0 : WP_FromParent = 0 : ParentFlag = 1
         ' Only stored data is reset; markers already on the map remain.
         WP_Count = 0
         ReDim Places(1, 3)
@@ -165,8 +165,8 @@ Public Class GMapsX
                             Places(Type - 1, 0) = Name : Places(Type - 1, 1) = GeoInfo(4) : Places(Type - 1, 2) = GeoInfo(5) : Places(Type - 1, 3) = GeoInfo(3)
                             DefPlaces = DefPlaces Or Type
                             ' Once ParentFlag is 0 this adds nothing. Only places the host loaded
-                            ' before any button click are recorded, and LoadGMaps restores the
-                            ' counts from these values.
+                            ' before any button click since the last Clear are recorded, and
+                            ' LoadGMaps restores the counts from these values.
                             PlacesFromParent = PlacesFromParent Or (Type * ParentFlag)
                         End If
                         ' IndexWP is the zero-based slot of the new waypoint, or -1 for a place.
@@ -267,7 +267,7 @@ Public Class GMapsX
             ' Example: longitude "-9.141795" gives 9°; 0.141795 × 60 = 8.5077 gives 8'; 0.5077 ×
             ' 60 = 30.46''. The result is "09° 08' 30.46'' W". CDbl reads the text with the
             ' current culture.
-            Coord2DMS = Microsoft.VisualBasic.Right("0" & Deg.ToString, 2) & "° " & Microsoft.VisualBasic.Right("0" & Min.ToString, 2) & "' " & Format(Sec, "00.00") & "'' " & Ref
+            Coord2DMS = Format(Deg, "00") & "° " & Microsoft.VisualBasic.Right("0" & Min.ToString, 2) & "' " & Format(Sec, "00.00") & "'' " & Ref
         Else
             Coord2DMS = ""
         End If
@@ -399,7 +399,7 @@ Public Class GMapsX
         ' Each row is label, name, latitude, longitude and address.
         Dim LP(4) As String
         LP(0) = _MyPlace
-        If DefPlaces > 0 Then
+        If (DefPlaces And 1) > 0 Then
             LP(1) = Places(0, 0)
             LP(2) = Places(0, 1)
             LP(3) = Places(0, 2)
@@ -443,6 +443,11 @@ Public Class GMapsX
     End Sub
 
     Private Sub Lx_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles LxName.KeyPress, LxAddr.KeyPress, LxCode.KeyPress, LxCity.KeyPress, LxRegi.KeyPress, LxCtry.KeyPress, LxLat.KeyPress, LxLng.KeyPress
+        ' Enter moves on to the next box in tab order, without the beep.
+        If e.KeyChar = ChrW(Keys.Enter) Then
+            e.Handled = True
+            SelectNextControl(CType(sender, Control), True, True, True, True)
+        End If
     End Sub
 
     Private Sub BxMyPlace_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BxMyPlace.Click

@@ -34,6 +34,10 @@ Public Class MapTests
         Find(Of Button)(Name).PerformClick()
     End Sub
 
+    Private Sub Raise(ByVal Target As Control, ByVal Handler As String, ByVal e As EventArgs)
+        GetType(Control).GetMethod(Handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {e})
+    End Sub
+
     Private Sub LoadTwoPlacesAndMap(ByVal ParamArray WayPoints As String())
         G.LoadPlace(1, "Home", "PRACA DO COMERCIO, LISBOA")
         G.LoadPlace(2, "Work", "CAMPO PEQUENO")
@@ -163,5 +167,60 @@ Public Class MapTests
         Assert.False(G.Visible)
         Assert.True(Host.ControlBox)
         Assert.Equal(FormWindowState.Normal, Host.WindowState)
+    End Sub
+
+    <Fact>
+    Public Sub Clear_LeavesTheControlAsBeforeAnyLoadPlace()
+        LoadTwoPlacesAndMap("TORRE DE BELEM")
+        Click("bOptions")
+        Find(Of TextBox)("LxAddr").Text = "CABO DA ROCA"
+        Click("BxWayPt")
+        Calls()
+        G.Clear()
+        G.LoadPlace(2, "Tower", "TORRE DE BELEM")
+        G.LoadGMaps()
+        Assert.Equal("Init(""38.7438882"",""-9.141795"")" & vbLf &
+                     "AddMarker(2,""Tower"",""38.6915997"",""-9.2159689"",""Torre de Belém, Av. Brasília, 1400-038 Lisboa, Portugal"")" & vbLf, Calls())
+        Assert.False(Find(Of Button)("BxMy2X").Enabled)
+        Assert.Equal("0", Find(Of Label)("WPC").Text)
+    End Sub
+
+    <Fact>
+    Public Sub ListOfPoints_TenRows_MyPlaceNotDefinedWhenOnlyPlace2Is()
+        G.LoadPlace(2, "Tower", "TORRE DE BELEM")
+        G.LoadGMaps()
+        Using Box As New ModalBox
+            Click("bListP")
+            Dim Rows As String() = Assert.Single(Box.Texts).Split(CChar(vbLf)).Where(Function(R) R.Contains("|")).ToArray()
+            Assert.Equal(10, Rows.Length)
+            Assert.Equal("MyPlace|<not defined>|||", Rows(0))
+            Assert.Equal("Place2|Tower|38.6915997|-9.2159689|Torre de Belém, Av. Brasília, 1400-038 Lisboa, Portugal", Rows(1))
+            Assert.Equal("WayPoint 8||||", Rows(9))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EnterInADetailsBox_MovesToTheNextBox()
+        G.LoadGMaps()
+        Click("bOptions")
+        Dim Enter As New KeyPressEventArgs(ChrW(Keys.Enter)), Letter As New KeyPressEventArgs("a"c)
+        Find(Of TextBox)("LxName").Focus()
+        Raise(Find(Of TextBox)("LxName"), "OnKeyPress", Enter)
+        Assert.True(Enter.Handled)
+        Assert.Same(Find(Of TextBox)("LxAddr"), G.ActiveControl)
+        Raise(Find(Of TextBox)("LxAddr"), "OnKeyPress", Letter)
+        Assert.False(Letter.Handled)
+        Assert.Same(Find(Of TextBox)("LxAddr"), G.ActiveControl)
+    End Sub
+
+    <Fact>
+    Public Sub ShowDMS_WhileTheButtonIsHeld()
+        G.LoadGMaps()
+        Click("bOptions")
+        Find(Of TextBox)("LxLat").Text = "-9.141795"
+        Raise(Find(Of Button)("ShowDMS"), "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+        Assert.Equal("09° 08' 30.46'' S", Find(Of TextBox)("LxLat").Text)
+        Raise(Find(Of Button)("ShowDMS"), "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+        Assert.Equal("-9.141795", Find(Of TextBox)("LxLat").Text)
     End Sub
 End Class

@@ -40,6 +40,7 @@ Public Class ToolsTests
                                    Assert.Equal("09° 08' 30.46'' W", G.Coord2DMS("-9.141795", False))
                                    Assert.Equal("38° 44' 37.00'' S", G.Coord2DMS("-38.7436111", True))
                                    Assert.Equal("38° 44' 37.00'' N", G.Coord2DMS("38.7436111", True))
+                                   Assert.Equal("139° 41' 30.12'' E", G.Coord2DMS("139.6917", False))
                                    Assert.Equal("", G.Coord2DMS("5", True))
                                End Using
                            End Sub)
