@@ -55,11 +55,10 @@ Public Class Engine
             Go(CStr(Args(0)))
         ElseIf Method.Name = "InvokeScript" Then
             ReportScript(CStr(Args(0)))
-        ElseIf Method.Name.StartsWith("add_") Then
-            Dim EventName As String = Method.Name.Substring(4)
-            Handlers(EventName) = [Delegate].Combine(If(Handlers.ContainsKey(EventName), Handlers(EventName), Nothing), CType(Args(0), [Delegate]))
-        ElseIf Method.Name.StartsWith("remove_") AndAlso Handlers.ContainsKey(Method.Name.Substring(7)) Then
-            Handlers(Method.Name.Substring(7)) = [Delegate].Remove(Handlers(Method.Name.Substring(7)), CType(Args(0), [Delegate]))
+        ElseIf Method.Name.StartsWith("add_") OrElse Method.Name.StartsWith("remove_") Then
+            Dim EventName As String = Method.Name.Substring(Method.Name.IndexOf("_"c) + 1)
+            Dim Current As [Delegate] = If(Handlers.ContainsKey(EventName), Handlers(EventName), Nothing)
+            Handlers(EventName) = If(Method.Name.StartsWith("add_"), [Delegate].Combine(Current, CType(Args(0), [Delegate])), [Delegate].Remove(Current, CType(Args(0), [Delegate])))
         ElseIf Method.ReturnType.IsValueType AndAlso Method.ReturnType IsNot GetType(Void) Then
             Result = Activator.CreateInstance(Method.ReturnType)
         End If

@@ -16,7 +16,6 @@ Public Class XMLDOM
     Public Function Load(ByVal Url As String) As Boolean
         Dim Geocoder As String = Environment.GetEnvironmentVariable("GMAPSX_GEOCODER")
         If Geocoder > "" Then Url = Url.Replace("://maps.googleapis.com/", "://" & Geocoder & "/")
-        Doc = New XmlDocument
         Try
             Using Client As New Net.WebClient With {.Encoding = Text.Encoding.UTF8}
                 Doc.LoadXml(Client.DownloadString(Url))
