@@ -110,9 +110,13 @@ Public Class MapTests
     End Sub
 
     <Fact>
-    Public Sub DeleteButtons_RemoveTheLastWayPoint_ThenAll()
+    Public Sub DeleteButtons_RemoveTheLastWayPoint_ThenAll_AlsoAfterAMessageBox()
         LoadTwoPlacesAndMap("TORRE DE BELEM", "AEROPORTO", "CABO DA ROCA")
         Click("bOptions")
+        Using Box As New ModalBox
+            Click("BxMyPlace")
+            Assert.Contains("Type any Address element(s)", Assert.Single(Box.Texts))
+        End Using
         Click("BxDelWP")
         Assert.Equal("RemoveMarker()" & vbLf & "AdjustVP()" & vbLf, Calls())
         Assert.Equal("2", Find(Of Label)("WPC").Text)

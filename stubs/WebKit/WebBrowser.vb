@@ -1,8 +1,9 @@
 ' Stand-in for the browser engine behind Mono's WebBrowser control, which has none here. With
 ' MONO_BROWSER_ENGINE=webkit, Mono loads this assembly (mono-webkit) from the program's folder and
-' creates Mono.WebKit.WebBrowser as its IWebBrowser. It renders nothing: Go reads the page file and
-' finishes the load at once, and each script call that the control makes is written to standard
-' output, with an error line where the page defines no function of that name.
+' creates Mono.WebKit.WebBrowser as its IWebBrowser. It renders nothing: Go (and Reload, on the last
+' page) reads the page file and finishes the load at once, and each script call that the control
+' makes is written to standard output, with an error line where the page defines no function of
+' that name.
 ' Visual Basic cannot declare the engine interfaces' events whose delegates return a value, so the
 ' class hands out a proxy (Engine) that answers IWebBrowser, INavigation and IDocument calls.
 <EngineProxy>
@@ -21,14 +22,16 @@ End Class
 
 ''' <summary>
 ''' Answers each engine call: Load succeeds at once (so the control attaches its events), Go loads
-''' the page, InvokeScript reports the call, Document and Navigation are the proxy itself, events
-''' keep their handlers; every other member does nothing and returns its type's default.
+''' the page, Reload loads the last page again, InvokeScript reports the call, Document and
+''' Navigation are the proxy itself, events keep their handlers; every other member does nothing
+''' and returns its type's default.
 ''' </summary>
 Public Class Engine
     Inherits RealProxy
     Implements IRemotingTypeInfo
     Private ReadOnly Handlers As New Dictionary(Of String, [Delegate])
     Private ReadOnly PageFunctions As New HashSet(Of String)
+    Private LastUrl As String
 
     Public Sub New()
         MyBase.New(GetType(IWebBrowser))
@@ -53,6 +56,8 @@ Public Class Engine
             Result = GetTransparentProxy()
         ElseIf Method.Name = "Go" AndAlso TypeOf Args(0) Is String Then
             Go(CStr(Args(0)))
+        ElseIf Method.Name = "Reload" AndAlso LastUrl IsNot Nothing Then
+            Go(LastUrl)
         ElseIf Method.Name = "InvokeScript" Then
             ReportScript(CStr(Args(0)))
         ElseIf Method.Name.StartsWith("add_") OrElse Method.Name.StartsWith("remove_") Then
@@ -66,6 +71,7 @@ Public Class Engine
     End Function
 
     Private Sub Go(ByVal Url As String)
+        LastUrl = Url
         Dim Path As String = If(Url.StartsWith("file:"), New Uri(Url).LocalPath, Url).Replace("\", "/")
         PageFunctions.Clear()
         If IO.File.Exists(Path) Then
