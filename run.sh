@@ -14,12 +14,12 @@ trap 'kill $!' EXIT
 case "$1" in
     test)
         dotnet build tests -v q -nologo
-        xvfb-run -a mono tests/bin/Debug/net48/xunit.console.exe tests/bin/Debug/net48/GMapsX.Tests.dll -parallel none ;;
+        xvfb-run -a -s "-screen 0 1280x1024x24 -noreset" mono tests/bin/Debug/net48/xunit.console.exe tests/bin/Debug/net48/GMapsX.Tests.dll -parallel none -appdomains denied ;;
     example)
         dotnet build example -v q -nologo
         shift
         cd example/bin/Debug/net48
         if [ -n "$DISPLAY" ]; then mono GMapsXExample.exe "$@"
-        else xvfb-run -a -s "-screen 0 1400x800x24" mono GMapsXExample.exe "$@"; fi ;;
+        else xvfb-run -a -s "-screen 0 1400x800x24 -noreset" mono GMapsXExample.exe "$@"; fi ;;
     *) echo "usage: bash run.sh test | bash run.sh example [ADDRESS ...]" >&2; exit 2 ;;
 esac
