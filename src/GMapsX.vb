@@ -248,8 +248,8 @@ Public Class GMapsX
         Dim Decl As Double, Deg As Integer, Min As Integer, Sec As Single
         Dim d As Double
         Dim Ref As String = ""
-        ' Text of one character or less yields an empty string.
-        If Len(Coord) > 1 Then
+        ' Text of one character or less, or text that is not a number, yields an empty string.
+        If Len(Coord) > 1 AndAlso IsNumeric(Coord) Then
             Decl = CDbl(Coord)
             If Decl < 0 Then
                 Decl = Math.Abs(Decl)
@@ -274,13 +274,15 @@ Public Class GMapsX
     End Function
     ''' <summary>
     ''' Stores new coordinates for a place or waypoint moved on the map and reports them with
-    ''' Adjusted = True. CntWP is 1-based, and the zero-based index is what the event carries.
+    ''' Adjusted = True; a failed lookup keeps the stored point. CntWP is 1-based, and the
+    ''' zero-based index is what the event carries.
     ''' </summary>
     Public Sub GetAdjust(ByVal Type As Integer, ByVal CntWP As Integer, ByVal NewLat As String, ByVal NewLng As String)
         Dim Indx As Integer = CntWP - 1
         Dim GeoInfo(5) As String
         GeoInfo = GeoCodeRev(True, , NewLat, NewLng)
         LxRetA.Text = GeoInfo(3) : Refresh()
+        If GeoInfo(0) <> "0" Then Return
         If Type = 0 Then
             WayPts(Indx, 1) = GeoInfo(4) : WayPts(Indx, 2) = GeoInfo(5) : WayPts(Indx, 3) = GeoInfo(3)
         Else
@@ -304,6 +306,7 @@ Public Class GMapsX
             If Error_Color < 3 Then
                 Dim Reset As RegistryKey = Registry.CurrentUser.OpenSubKey(RegistrySubKey, True)
                 Reset.DeleteValue(ProgName)
+                Reset.Close()
             End If
             ShowInfoBox()
         End If

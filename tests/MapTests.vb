@@ -78,7 +78,7 @@ Public Class MapTests
     End Sub
 
     <Fact>
-    Public Sub GetAdjust_StoresTheMovedPoint_AndReportsAdjusted()
+    Public Sub GetAdjust_StoresTheMovedPoint_AndReportsAdjusted_ButNotOnAFailedLookup()
         Dim Reported As String = ""
         AddHandler G.GeoResults, Sub(Adjusted, Type, IndexWP, Address, Lat, Lng, Accuracy) Reported = String.Join("|", Adjusted, Type, IndexWP, Address, Lat, Lng, Accuracy)
         LoadTwoPlacesAndMap("TORRE DE BELEM")
@@ -87,6 +87,10 @@ Public Class MapTests
         Assert.Equal("Sydney Opera House, Bennelong Point, Sydney NSW 2000, Australia", Find(Of Label)("LxRetA").Text)
         G.GetAdjust(0, 1, "38.7140", "-9.1336")
         Assert.Equal("True|0|0|Castelo de São Jorge, R. de Santa Cruz do Castelo, 1100-129 Lisboa, Portugal|38.7139092|-9.1334762|ROOFTOP", Reported)
+        Using Box As New ModalBox
+            G.GetAdjust(2, 0, "0.0", "0.0")
+        End Using
+        Assert.StartsWith("True|0|0|", Reported)
         G.LoadGMaps()
         Assert.Contains("AddMarker(2,""Work"",""-33.8567844"",""151.2152967""", Calls())
     End Sub
@@ -222,9 +226,12 @@ Public Class MapTests
         G.LoadGMaps()
         Click("bOptions")
         Find(Of TextBox)("LxLat").Text = "-9.141795"
+        Find(Of TextBox)("LxLng").Text = "abc"
         Raise(Find(Of Button)("ShowDMS"), "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
         Assert.Equal("09° 08' 30.46'' S", Find(Of TextBox)("LxLat").Text)
+        Assert.Equal("", Find(Of TextBox)("LxLng").Text)
         Raise(Find(Of Button)("ShowDMS"), "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
         Assert.Equal("-9.141795", Find(Of TextBox)("LxLat").Text)
+        Assert.Equal("abc", Find(Of TextBox)("LxLng").Text)
     End Sub
 End Class
