@@ -206,7 +206,7 @@ Public Class GMapsX
         Visible = True
         WBrowser.Navigate(Application.StartupPath & "\GMaps1.html")
         IsWBReady(WBrowser) ' This function is here only to ensure the WebBrowser is ready and Document with elements are Loaded before we try to DoInvoke the script..
-        Dim oArray As Object = New Object() {CType(Center_Lat, String), CType(Center_Lng, String)}
+        Dim oArray As Object = New Object() {Center_Lat, Center_Lng}
         ' Init must run before any marker is added.
         WBrowser.Document.InvokeScript("Init", oArray)
         For i As Integer = 0 To If(DefPlaces = 3, 1, DefPlaces - 1)
@@ -622,9 +622,9 @@ Public Class GMapsX
     Private Function IsWBReady(ByVal WB As WebBrowser) As Boolean
         Dim EndTime, CurTime As Date
         EndTime = Now.AddSeconds(5)
-        ' ReadyState 4 is Complete. Messages are pumped in half-second slices for at most 5
-        ' seconds, so other UI events can run during the wait.
-        While WB.ReadyState < 4 And Now < EndTime
+        ' Messages are pumped in half-second slices for at most 5 seconds, so other UI events can
+        ' run during the wait.
+        While WB.ReadyState < WebBrowserReadyState.Complete And Now < EndTime
             CurTime = Now.AddSeconds(0.5)
             While Now <= CurTime
                 System.Windows.Forms.Application.DoEvents()
