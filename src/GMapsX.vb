@@ -358,7 +358,7 @@ Public Class GMapsX
         End If
     End Sub
 
-    Private Sub bAdjustP2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BxAdjustP2.Click
+    Private Sub BxAdjustP2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BxAdjustP2.Click
         WBrowser.Document.InvokeScript("AdjustP2")
         BxAdjustVP.Enabled = True : BxAdjustP2.Enabled = False
     End Sub
@@ -398,44 +398,44 @@ Public Class GMapsX
     End Sub
 
     Private Sub bListP_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bListP.Click
-        Dim Qp As New _List
+        Dim vList As New _List
         ' Each row is label, name, latitude, longitude and address.
-        Dim LP(4) As String
-        LP(0) = _MyPlace
+        Dim Row(4) As String
+        Row(0) = _MyPlace
         If (DefPlaces And 1) > 0 Then
-            LP(1) = Places(0, 0)
-            LP(2) = Places(0, 1)
-            LP(3) = Places(0, 2)
-            LP(4) = Places(0, 3)
-        Else : LP(1) = "<not defined>"
+            Row(1) = Places(0, 0)
+            Row(2) = Places(0, 1)
+            Row(3) = Places(0, 2)
+            Row(4) = Places(0, 3)
+        Else : Row(1) = "<not defined>"
         End If
-        Qp.LoadPlace(LP)
-        Array.Clear(LP, 0, 5)
-        LP(0) = _Place2
+        vList.LoadPlace(Row)
+        Array.Clear(Row, 0, 5)
+        Row(0) = _Place2
         If DefPlaces > 1 Then
-            LP(1) = Places(1, 0)
-            LP(2) = Places(1, 1)
-            LP(3) = Places(1, 2)
-            LP(4) = Places(1, 3)
-        Else : LP(1) = "<not defined>"
+            Row(1) = Places(1, 0)
+            Row(2) = Places(1, 1)
+            Row(3) = Places(1, 2)
+            Row(4) = Places(1, 3)
+        Else : Row(1) = "<not defined>"
         End If
-        Qp.LoadPlace(LP)
-        Array.Clear(LP, 0, 5)
+        vList.LoadPlace(Row)
+        Array.Clear(Row, 0, 5)
         ' The list always gets 10 rows: the two places, then 8 waypoint slots. Empty slots carry
         ' only their label.
         For i As Integer = 0 To 7
-            Array.Clear(LP, 0, 5)
-            LP(0) = "WayPoint " + (i + 1).ToString
+            Array.Clear(Row, 0, 5)
+            Row(0) = "WayPoint " + (i + 1).ToString
             If i < WP_Count Then
-                LP(1) = WayPts(i, 0)
-                LP(2) = WayPts(i, 1)
-                LP(3) = WayPts(i, 2)
-                LP(4) = WayPts(i, 3)
+                Row(1) = WayPts(i, 0)
+                Row(2) = WayPts(i, 1)
+                Row(3) = WayPts(i, 2)
+                Row(4) = WayPts(i, 3)
             End If
-            Qp.LoadPlace(LP)
+            vList.LoadPlace(Row)
         Next
-        Qp.ShowDialog()
-        Qp.Dispose()
+        vList.ShowDialog()
+        vList.Dispose()
     End Sub
 
     Private Sub bOptions_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bOptions.Click
@@ -507,7 +507,7 @@ Public Class GMapsX
 
     Private Function GeoCodeRev(ByVal Reverse As Boolean, ByVal Optional Addr As String = "", ByVal Optional Lat As String = "", ByVal Optional Lng As String = "") As Array
         'Connect to Google Maps Geocoding Services and return RETSTAT, Status, Location_Type, Formatted_Address, Latitude, Longitude
-        Dim Inet As Object, RequestType As String
+        Dim XmlDoc As Object, RequestUrl As String
         Dim RetArr(5) As String
         RetArr(0) = "0"
         If Reverse Then
@@ -520,14 +520,14 @@ Public Class GMapsX
         End If
         If RetArr(0) = "0" Then
             Try
-                Inet = CreateObject("Microsoft.XMLDOM")
+                XmlDoc = CreateObject("Microsoft.XMLDOM")
                 ' Addr is appended without URL encoding. Only text built by PrepFullAddr has had
                 ' "&", "=", "?" and "#" turned into spaces. Coordinates always go out with dot
                 ' separators.
-                RequestType = "http://maps.googleapis.com/maps/api/geocode/xml?" & If(Reverse, "latlng=" & Str2DSDot(Lat) & "," & Str2DSDot(Lng), "address=" & Addr) & "&sensor=false"
-                With Inet
+                RequestUrl = "http://maps.googleapis.com/maps/api/geocode/xml?" & If(Reverse, "latlng=" & Str2DSDot(Lat) & "," & Str2DSDot(Lng), "address=" & Addr) & "&sensor=false"
+                With XmlDoc
                     ' Async = False blocks the UI thread until the reply has loaded.
-                    .Async = False : .resolveExternals = False : .Load(RequestType)
+                    .Async = False : .resolveExternals = False : .Load(RequestUrl)
                     RetArr(1) = .selectSingleNode("GeocodeResponse/status").Text
                     ' A missing node makes .Text throw. Every reply without a location,
                     ' ZERO_RESULTS included, therefore ends in the Catch, which picks the code
@@ -540,7 +540,7 @@ Public Class GMapsX
                     RetArr(4) = Str2DSCulture(.selectSingleNode("//location/lat").Text)
                     RetArr(5) = Str2DSCulture(.selectSingleNode("//location/lng").Text)
                 End With
-                Inet = Nothing
+                XmlDoc = Nothing
             Catch ex As Exception
                 ' Status never read gives 11. ZERO_RESULTS gives 9 for reverse and 10 for forward
                 ' lookups. Any other status gives 12. The three tests exclude each other.

@@ -3,7 +3,7 @@ Public Class _List
     ''' Adds one row: label, name, latitude, longitude and address. The caller reuses its array, so
     ''' the values are copied into the row.
     ''' </summary>
-    Public Sub LoadPlace(ByVal LP As String())
-        LVPoints.Items.Add(New ListViewItem(LP))
+    Public Sub LoadPlace(ByVal Row As String())
+        LVPoints.Items.Add(New ListViewItem(Row))
     End Sub
 End Class
